@@ -24,9 +24,10 @@ Public Class dlgProfileManager
     Private Sub dlgProfileManager_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             ' The Cancel button and Esc both return No, which skips saving. Closing the window any
-            ' other way gives a CloseReason other than None and also returns here.
+            ' other way gives a CloseReason other than None and also returns here, unless OK closes it
+            ' (Mono reports that close as UserClosing).
             If DialogResult = Windows.Forms.DialogResult.No OrElse _
-                e.CloseReason <> CloseReason.None Then Exit Sub
+                (e.CloseReason <> CloseReason.None AndAlso DialogResult <> Windows.Forms.DialogResult.OK) Then Exit Sub
             'Saving changes 
             If m_CustomProperties.Instance <> nudInstance.Value Then
                 m_CustomProperties.Instance = nudInstance.Value
@@ -233,6 +234,7 @@ Public Class dlgProfileManager
             End With
             With m_CustomProperties.AlgoOrderProperty(4)
                 rbIntervalSeconds.Checked = CBool(.DefValue)
+                rbIntervalMinutes.Checked = Not CBool(.DefValue)
                 lIntervalUnit.Text = IIf(rbIntervalMinutes.Checked, rbIntervalMinutes.Text, rbIntervalSeconds.Text)
             End With
             ' The unit radio is loaded before the value. The conversion that its CheckedChanged
