@@ -29,7 +29,9 @@ Public Class frmMain
             Using dlg As New dlgProfileManager
                 dlg.AOShortName = "TW"
                 dlg.CustomProperties = m_CustomProperties
-                If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.Yes Then
+                ' The dialog closes itself when it has no properties; under Mono, showing it then
+                ' would leave this window disabled.
+                If Not dlg.IsDisposed AndAlso dlg.ShowDialog(Me) = Windows.Forms.DialogResult.Yes Then
                     Serialize(dlg.CustomProperties, GetXMLFileName(Application.ProductName, CStr(dlg.CustomProperties.Instance)))
                 End If
             End Using

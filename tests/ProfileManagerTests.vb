@@ -44,6 +44,14 @@ Public Class ProfileManagerTests
         End Get
     End Property
 
+    ''' <summary> Shows the main window as the program starts it with this instance number. </summary>
+    Private Shared Sub ShowMainWindow(ByVal instance As String)
+        GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", _
+            Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue( _
+            Global.AlgorithmicOrders.My.MyProject.Application, New ObjectModel.ReadOnlyCollection(Of String)({instance}))
+        MainWindow.Show()
+    End Sub
+
     ''' <summary> The profile file that the program names with its product name. </summary>
     Private Shared Function ProfileFile(ByVal instance As Integer) As String
         Return GetXMLFileName("AlgorithmicOrders", CStr(instance))
@@ -167,9 +175,6 @@ Public Class ProfileManagerTests
     Public Sub MainWindowLoadsAndSavesTheInstanceProfile()
         IO.File.Delete(ProfileFile(6))
         Serialize(NewProfile(4, "True", "True", "False", "5", "True", "60", "False", "1", "0", "True", "2026-01-01 00:00:00"), ProfileFile(4))
-        GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", _
-            Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue( _
-            Global.AlgorithmicOrders.My.MyProject.Application, New ObjectModel.ReadOnlyCollection(Of String)({"4"}))
         Dim nChunkSizeShown As Decimal
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
@@ -180,7 +185,7 @@ Public Class ProfileManagerTests
                                    Find(Of NumericUpDown)(dlg, "nudInstance").Value = 6
                                    dlg.AcceptButton.PerformClick()
                                End Sub
-        MainWindow.Show()
+        ShowMainWindow("4")
         timer.Start()
         Find(Of Button)(MainWindow, "btnProfileManager").PerformClick()
         MainWindow.Close()
@@ -190,11 +195,14 @@ Public Class ProfileManagerTests
 
     <Fact>
     Public Sub NoPropertiesIsReported()
-        Dim dlg As New dlgProfileManager
-        dlg.AOShortName = "TW"
-        dlg.CustomProperties = Nothing
-        Assert.Contains(Find(Of ListBox)(MainWindow, "lstMessages").Items.Cast(Of String)(), _
-            Function(m) m.Contains("There are no properties."))
+        IO.File.Delete(ProfileFile(8))
+        ShowMainWindow("8")
+        Find(Of Button)(MainWindow, "btnProfileManager").PerformClick()
+        Dim messages = Find(Of ListBox)(MainWindow, "lstMessages").Items.Cast(Of String)().ToList()
+        Dim bEnabled As Boolean = MainWindow.Enabled
+        MainWindow.Close()
+        Assert.True(bEnabled)
+        Assert.Contains(messages, Function(m) m.Contains("There are no properties."))
     End Sub
 
     <Fact>
