@@ -108,7 +108,7 @@ Public Class dlgProfileManager
             End With
             ' The start time is saved only when the order is not set to run immediately.
             With m_CustomProperties.AlgoOrderProperty(10)
-                If CDate(.DefValue) <> dtpExecutionStartTime.Value AndAlso _
+                If CDate(.DefValue) <> CDate(CStr(dtpExecutionStartTime.Value)) AndAlso _
                     Not cbExecuteImmediately.Checked Then
                     .DefValue = CStr(dtpExecutionStartTime.Value)
                     m_HasChanges = True
@@ -208,9 +208,9 @@ Public Class dlgProfileManager
                 ' 0.
                 .Enabled = m_AOShortName.Length + _
                     CStr(m_CustomProperties.Instance).Length <= 4
-                ' Maximum is set before Value. A stored instance above it makes the Value setter
-                ' throw, and the fields after it keep their designer defaults.
-                .Maximum = 10 ^ (4 - m_AOShortName.Length) - 1
+                ' Maximum is set before Value. It also takes in a stored instance above it, which
+                ' is then shown in the disabled field and kept.
+                .Maximum = Math.Max(10 ^ (4 - m_AOShortName.Length) - 1, m_CustomProperties.Instance)
                 .Value = m_CustomProperties.Instance
             End With
 

@@ -77,6 +77,13 @@ Public Class ProfileManagerTests
         Assert.Contains("Chunk_Size_Duration", Find(Of Label)(MainWindow, "lblAppMode").Text)
         Dim startTime = CDate(Deserialize(ProfileFile(5)).AlgoOrderProperty(10).DefValue)
         Assert.InRange((startTime - Date.Now.AddMinutes(5)).TotalSeconds, -60, 60)
+
+        ' An instance too long for the short name is kept in the disabled field, and the rest loads.
+        profile.Instance = 100
+        dlg = OpenDialog(profile)
+        Assert.False(Find(Of NumericUpDown)(dlg, "nudInstance").Enabled)
+        Assert.Equal(100D, Find(Of NumericUpDown)(dlg, "nudInstance").Value)
+        Assert.Equal(25D, Find(Of NumericUpDown)(dlg, "nudChunkSize").Value)
     End Sub
 
     <Fact>
