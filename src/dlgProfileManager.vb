@@ -228,9 +228,9 @@ Public Class dlgProfileManager
             frmMain.SetAppMode(m_InputType)
 
             With m_CustomProperties.AlgoOrderProperty(3)
-                Dim mdlAlgOrder As New modAlgorithmicOrderHelper.AlgorithmicOrderContractsCount(.DefValue)
-                nudChunkSize.Value = mdlAlgOrder.Value
-                cbPercent_ChunkSize.Checked = (mdlAlgOrder.Type = eAlgorithmicOrderContractsCountType.Percentage)
+                Dim contractsCount As New modAlgorithmicOrderHelper.AlgorithmicOrderContractsCount(.DefValue)
+                nudChunkSize.Value = contractsCount.Value
+                cbPercent_ChunkSize.Checked = (contractsCount.Type = eAlgorithmicOrderContractsCountType.Percentage)
             End With
             With m_CustomProperties.AlgoOrderProperty(4)
                 rbIntervalSeconds.Checked = CBool(.DefValue)
