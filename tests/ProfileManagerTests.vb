@@ -1,4 +1,4 @@
-''' <summary> One test for each job of the TWAP Profile Manager, through the dialog as the program joins it. </summary>
+''' <summary> Tests of the TWAP Profile Manager, through the dialog as the program joins it. </summary>
 Public Class ProfileManagerTests
 
 #Region " Helpers "
